@@ -70,7 +70,9 @@ Public Class MesgTests
     <Fact>
     Public Sub CancelClosesTheLockedProgram()
         Start("Notes", Sub(f, x)
+                           Dim clicked = Now
                            f.cmdclose.PerformClick()
+                           Assert.True(Now - clicked < TimeSpan.FromSeconds(5))
                            Assert.True(x.HasExited)
                            Assert.False(f.Visible)
                        End Sub)
