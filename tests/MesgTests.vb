@@ -61,7 +61,7 @@ Public Class MesgTests
     <Fact>
     Public Sub ExitEndsTheProgram()
         Dim app = Process.Start("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "tracker.exe") & """ Exit")
-        Process.Start("xdotool", "search --sync --name ^mesg$ windowfocus --sync key Return").WaitForExit()
+        Process.Start("xdotool", "search --sync --onlyvisible --name ^mesg$ windowfocus --sync key Return").WaitForExit()
         Dim ended = app.WaitForExit(10000)
         If Not ended Then app.Kill()
         Assert.True(ended)
