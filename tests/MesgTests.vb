@@ -1,8 +1,9 @@
 ' The jobs of the prompt, through the start and mesg, against real X windows under Xvfb.
 Public Class MesgTests
 
-    Private Shared Function Mapped(title As String) As Boolean
-        Dim info As New ProcessStartInfo("xwininfo", "-name """ & title & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+    ' Whether the locked window (appHW) is shown; by id, since mesg's Label1 carries the same name.
+    Private Shared Function Mapped() As Boolean
+        Dim info As New ProcessStartInfo("xwininfo", "-id " & appHW.ToInt64()) With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Return Process.Start(info).StandardOutput.ReadToEnd().Contains("IsViewable")
     End Function
 
@@ -34,7 +35,7 @@ Public Class MesgTests
     <Fact>
     Public Sub StartHidesTheWindowAndShowsThePrompt()
         Start("Calc", Sub(f, x)
-                          Assert.False(Mapped("Calc"))
+                          Assert.False(Mapped())
                           Assert.True(f.Visible)
                           Assert.Equal("Calc", f.Label1.Text)
                           Assert.StartsWith("No Password Found.", f.Label3.Text)
@@ -48,11 +49,11 @@ Public Class MesgTests
                                   f.txtpwd.Text = "wrong"
                                   f.cmdcancel.PerformClick()
                                   Assert.True(f.Visible)
-                                  Assert.False(Mapped("Task Manager"))
+                                  Assert.False(Mapped())
                                   f.txtpwd.Text = "secret"
                                   f.cmdcancel.PerformClick()
                                   Assert.False(f.Visible)
-                                  Assert.True(Mapped("Task Manager"))
+                                  Assert.True(Mapped())
                                   Assert.Equal("Task Manager", allowedApp)
                                   Assert.True(taskmanUnLocked)
                               End Sub)
