@@ -24,7 +24,7 @@ Partial Class mesg
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.cmdcancel = New System.Windows.Forms.Button()
+        Me.cmdcontinue = New System.Windows.Forms.Button()
         Me.txtpwd = New System.Windows.Forms.TextBox()
         Me.cmdclose = New System.Windows.Forms.Button()
         Me.cmdhelp = New System.Windows.Forms.LinkLabel()
@@ -60,18 +60,18 @@ Partial Class mesg
         Me.Label1.Text = "Program blocked"
         Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'cmdcancel
+        'cmdcontinue
         '
-        Me.cmdcancel.BackColor = System.Drawing.Color.Transparent
-        Me.cmdcancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.cmdcancel.ForeColor = System.Drawing.Color.Black
-        Me.cmdcancel.Location = New System.Drawing.Point(13, 18)
-        Me.cmdcancel.Margin = New System.Windows.Forms.Padding(4)
-        Me.cmdcancel.Name = "cmdcancel"
-        Me.cmdcancel.Size = New System.Drawing.Size(88, 28)
-        Me.cmdcancel.TabIndex = 1
-        Me.cmdcancel.Text = "Continue"
-        Me.cmdcancel.UseVisualStyleBackColor = False
+        Me.cmdcontinue.BackColor = System.Drawing.Color.Transparent
+        Me.cmdcontinue.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdcontinue.ForeColor = System.Drawing.Color.Black
+        Me.cmdcontinue.Location = New System.Drawing.Point(13, 18)
+        Me.cmdcontinue.Margin = New System.Windows.Forms.Padding(4)
+        Me.cmdcontinue.Name = "cmdcontinue"
+        Me.cmdcontinue.Size = New System.Drawing.Size(88, 28)
+        Me.cmdcontinue.TabIndex = 1
+        Me.cmdcontinue.Text = "Continue"
+        Me.cmdcontinue.UseVisualStyleBackColor = False
         '
         'txtpwd
         '
@@ -198,7 +198,7 @@ Partial Class mesg
         'Panel2
         '
         Me.Panel2.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.Panel2.Controls.Add(Me.cmdcancel)
+        Me.Panel2.Controls.Add(Me.cmdcontinue)
         Me.Panel2.Controls.Add(Me.cmdhelp)
         Me.Panel2.Controls.Add(Me.cmdclose)
         Me.Panel2.Dock = System.Windows.Forms.DockStyle.Bottom
@@ -235,7 +235,7 @@ Partial Class mesg
         '
         'mesg
         '
-        Me.AcceptButton = Me.cmdcancel
+        Me.AcceptButton = Me.cmdcontinue
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.AutoValidate = System.Windows.Forms.AutoValidate.EnableAllowFocusChange
@@ -271,7 +271,7 @@ Partial Class mesg
     End Sub
 
     Friend WithEvents Label1 As Windows.Forms.Label
-    Friend WithEvents cmdcancel As Windows.Forms.Button
+    Friend WithEvents cmdcontinue As Windows.Forms.Button
     Friend WithEvents txtpwd As Windows.Forms.TextBox
     Friend WithEvents cmdclose As Windows.Forms.Button
     Friend WithEvents lblpwd As Windows.Forms.Label

@@ -1,6 +1,6 @@
 Public Class mesg
 
-    Private Sub cmdcancel_Click(sender As Object, e As EventArgs) Handles cmdcancel.Click
+    Private Sub cmdcontinue_Click(sender As Object, e As EventArgs) Handles cmdcontinue.Click
 
 
         ' A wrong password leaves the prompt open with no message, so the user can retry until the
@@ -122,7 +122,7 @@ EndApp:
         txtpwd.Visible = True
         txtpwd.Focus()
         cmdpwd.Enabled = False
-        cmdcancel.Enabled = True
+        cmdcontinue.Enabled = True
         If NoOptions = True Then
             frameOptions.Visible = False
             cmdpwd.Enabled = False
@@ -140,7 +140,7 @@ EndApp:
         ' timerOut starts enabled with a 60000 ms interval, so this first runs one minute after
         ' the form is created.
         PostMessage(appHW, WM_CLOSE, 0, 0)
-        cmdcancel.Enabled = False
+        cmdcontinue.Enabled = False
         txtpwd.Enabled = False
         Me.Label3.Text = "Password time-out has been reached."
     End Sub

@@ -47,11 +47,11 @@ Public Class MesgTests
         Start("Task Manager", Sub(f, x)
                                   userPWD = "secret"
                                   f.txtpwd.Text = "wrong"
-                                  f.cmdcancel.PerformClick()
+                                  f.cmdcontinue.PerformClick()
                                   Assert.True(f.Visible)
                                   Assert.False(Mapped())
                                   f.txtpwd.Text = "secret"
-                                  f.cmdcancel.PerformClick()
+                                  f.cmdcontinue.PerformClick()
                                   Assert.False(f.Visible)
                                   Assert.True(Mapped())
                                   Assert.Equal("Task Manager", allowedApp)
@@ -116,7 +116,7 @@ Public Class MesgTests
         Start("Mail", Sub(f, x)
                           f.timerOut.Interval = 100
                           Dim deadline = Now.AddSeconds(5)
-                          Do While f.cmdcancel.Enabled And Now < deadline
+                          Do While f.cmdcontinue.Enabled And Now < deadline
                               Application.DoEvents()
                           Loop
                           Assert.False(f.txtpwd.Enabled)
